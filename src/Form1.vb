@@ -60,9 +60,14 @@ Public Class Form1
             Dim centerX As Double = drawImage.Width / 2 - size.Width / 2
             Dim centerY As Double = drawImage.Height / 2 - size.Height / 2
             .TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
-            .DrawString(timeNow, My.Settings.setFont, New SolidBrush(My.Settings.foregroundColor), New PointF(centerX, centerY))
+            Dim brush As New SolidBrush(My.Settings.foregroundColor)
+            .DrawString(timeNow, My.Settings.setFont, brush, New PointF(centerX, centerY))
+            brush.Dispose()
         End With
+        gfx.Dispose()
+        Dim oldImage As Image = PictureBox1.Image
         PictureBox1.Image = drawImage
+        oldImage?.Dispose()
     End Sub
 
     ''' <summary>

@@ -27,6 +27,10 @@ Public Class ClockTests
             Dim ink = InkColumns(image, Color.Yellow)
             Assert.NotEmpty(ink)
             Assert.InRange(ink.First() - (image.Width - 1 - ink.Last()), -8, 8)
+            Do While form.PictureBox1.Image Is image
+                Application.DoEvents()
+            Loop
+            Assert.Throws(Of ArgumentException)(Function() image.Width)
         End Using
     End Sub
 
