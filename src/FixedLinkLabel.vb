@@ -19,8 +19,7 @@ Public Class FixedLinkLabel
         ' This message is handled here and never passed to the base class.
         If m.Msg = WM_SETCURSOR Then
             ' Passing 0 as the instance loads a predefined system cursor.
-            Dim res As Integer = LoadCursor(0, IDC_HAND)
-            SetCursor(res)
+            SetCursor(LoadCursor(0, IDC_HAND))
             m.Result = IntPtr.Zero
         Else
             MyBase.WndProc(m)
